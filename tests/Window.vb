@@ -16,6 +16,8 @@ Friend Class Window
     Public Sub New(ByVal iniPath As String)
         Invoke(Form, "OnLoad", EventArgs.Empty)
         Answer(Sub(d)
+                   '既定のインスタンスは前のテストの選択を持つので、起動したばかりの状態に戻す
+                   DirectCast(d, Form_BROWSEINI).UseFileFlg = False
                    If iniPath Is Nothing Then
                        Click(d, "ButtonCancel")
                        Return
