@@ -129,6 +129,8 @@ Public Class Form_DataMatrix_SAMPLE
                                 MessageBoxButtons.OK, _
                                 MessageBoxIcon.Error)
             End Try
+            ' Grab One stays enabled only when the camera was opened.
+            ButtonGrabOne.Enabled = m_flgVideoOpened
         Else
             'カメラ未使用
             If Form_BROWSEINI.UseFileFlg = True Then
@@ -149,6 +151,7 @@ Public Class Form_DataMatrix_SAMPLE
         Try
 
             m_overlay.Figures.Clear() '図を全てクリア
+            ListView.Items.Clear() 'リストを全てクリア
             ' A device type not listed here grabs nothing and raises no error, so the time box
             ' then shows 0.000.
             Select Case m_video.DeviceType
@@ -338,7 +341,7 @@ Public Class Form_DataMatrix_SAMPLE
                             MessageBoxButtons.OK, _
                             MessageBoxIcon.Error)
         Catch ex As Exception
-            MessageBox.Show(String.Format("ErrorCode={0}", m_video.ErrorCode), _
+            MessageBox.Show(If(m_video Is Nothing, ex.Message, String.Format("ErrorCode={0}", m_video.ErrorCode)), _
                             "Error", _
                             MessageBoxButtons.OK, _
                             MessageBoxIcon.Error)

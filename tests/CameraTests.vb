@@ -19,6 +19,7 @@ Public Class CameraTests
         Dim ini As String = If(deviceType Is Nothing, "missing.ini", Window.WriteIni(deviceType))
         Using w As New Window(ini)
             Assert.Equal({message}, w.Messages)
+            Assert.False(w.Find(Of Button)("ButtonGrabOne").Enabled)
         End Using
     End Sub
 
@@ -34,6 +35,8 @@ Public Class CameraTests
             w.Click("ButtonExecute")
             Assert.Empty(w.Messages)
             Assert.Equal(2, w.Rows().Count)
+            w.Click("ButtonGrabOne")
+            Assert.Empty(w.Rows())
         End Using
     End Sub
 
