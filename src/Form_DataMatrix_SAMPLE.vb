@@ -428,7 +428,7 @@ Public Class Form_DataMatrix_SAMPLE
 
     End Sub
 
-    Private Sub ComboBoxTrigger_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxTrigger.SelectedIndexChanged, ComboBoxTrigger.SelectedIndexChanged
+    Private Sub ComboBoxTrigger_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxTrigger.SelectedIndexChanged
         Try
             If (m_flgVideoOpened = True) Then
                 ' The index is cast unchanged, so 0, 1 and 2 are sent for the three entries added
@@ -446,7 +446,7 @@ Public Class Form_DataMatrix_SAMPLE
 
     End Sub
 
-    Private Sub ExposureValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericUpDownExposure.ValueChanged, NumericUpDownExposure.ValueChanged
+    Private Sub ExposureValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericUpDownExposure.ValueChanged
         Try
             If m_flgVideoOpened = True Then
                 ' The control's minimum is 1 and it has no decimal places, so the cast always gets
