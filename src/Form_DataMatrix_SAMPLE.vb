@@ -26,13 +26,13 @@ Public Class Form_DataMatrix_SAMPLE
         ' must match those values. The order of the colour items below is tied to the index test
         ' in ButtonExecute_Click.
         ComboBoxTrigger.Items.Clear()
-        ComboBoxTrigger.Items.Add(CType("ノーマル", Object))
-        ComboBoxTrigger.Items.Add(CType("内部トリガ", Object))
-        ComboBoxTrigger.Items.Add(CType("外部トリガ", Object))
+        ComboBoxTrigger.Items.Add("ノーマル")
+        ComboBoxTrigger.Items.Add("内部トリガ")
+        ComboBoxTrigger.Items.Add("外部トリガ")
         ComboBoxTrigger.SelectedIndex = 0
         ComboBoxColorType.Items.Clear()
-        ComboBoxColorType.Items.Add(CType("黒シンボル(背景白)", Object))
-        ComboBoxColorType.Items.Add(CType("白シンボル(背景黒)", Object))
+        ComboBoxColorType.Items.Add("黒シンボル(背景白)")
+        ComboBoxColorType.Items.Add("白シンボル(背景黒)")
         ComboBoxColorType.SelectedIndex = 0
     End Sub
     Private Sub formMain_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
