@@ -68,8 +68,6 @@ Public Class Form_DataMatrix_SAMPLE
 
     'IniFile指定もしくは「カメラを使用せずに画像ファイルを読み込む」を選択するダイアログを表示
     Private Sub fnSetIniFile()
-        Dim formID As New Form_BROWSEINI()
-
         ' An empty path means no camera. UseFileFlg then decides between file-only mode and
         ' closing.
         m_strIniFilePath = ""
