@@ -402,11 +402,9 @@ Public Class Form_DataMatrix_SAMPLE
     'リストビュー内で選択された項目が変更されたとき、図形の表示/非表示変更
     Private Sub ListView_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView.SelectedIndexChanged
         Dim ix As Int32 '数え   
-        Dim idx As Int32
         Dim liItem As ListViewItem
         Dim flg As Boolean
 
-        idx = 0
         For ix = 0 To ListView.Items.Count - 1
             liItem = ListView.Items(ix)
             '選択されている項目が1つ以上ある時のみ処理→対象が選択or表示に
@@ -415,11 +413,10 @@ Public Class Form_DataMatrix_SAMPLE
             Else
                 flg = True
             End If
-            ' Figures(idx) is the cluster added for row idx in ButtonExecute_Click. This holds
+            ' Figures(ix) is the cluster added for row ix in ButtonExecute_Click. This holds
             ' only while the overlay and the list are cleared and filled together, one figure per
             ' row and in the same order.
-            m_overlay.Figures(idx).Enable = flg
-            idx = idx + 1
+            m_overlay.Figures(ix).Enable = flg
         Next
 
         CFviImageView1.Refresh()
