@@ -348,10 +348,10 @@ Public Class Form_DataMatrix_SAMPLE
 
     '「処理範囲設定」クリック
     Private Sub ButtonProcessSetArea_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonProcessSetArea.Click
-        If CFviImageView1.GetOverlayActive(3) Then '処理範囲図形the4thが表示されているとき
-            CFviImageView1.SetOverlayActive(3, False) '処理範囲図形the4thを非表示
+        If CFviImageView1.GetOverlayActive(3) Then '処理範囲図形(4番目のオーバーレイ)が表示されているとき
+            CFviImageView1.SetOverlayActive(3, False) '処理範囲図形を非表示
         Else
-            CFviImageView1.SetOverlayActive(3, True) '処理範囲図形the4thを表示
+            CFviImageView1.SetOverlayActive(3, True) '処理範囲図形を表示
         End If
         CFviImageView1.Refresh()
     End Sub
