@@ -492,7 +492,7 @@ Public Class Form_DataMatrix_SAMPLE
     End Sub
 
     'Ascopeの表示・非表示を切り替え
-    Private Sub CheckBoxAScope_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxAscope.CheckedChanged
+    Private Sub CheckBoxAscope_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxAscope.CheckedChanged
 
         ' The Indeterminate state also counts as on.
         If CheckBoxAscope.CheckState <> CheckState.Unchecked Then
