@@ -97,8 +97,6 @@ Public Class Form_DataMatrix_SAMPLE
                     NumericUpDownExposure.Enabled = False
                 End If
 
-                ButtonGrabOne.Enabled = True
-
                 ' The parameter controls are loaded from the parser only on the camera path. In
                 ' file-only mode they keep the designer defaults, for example SizeMin 10 and
                 ' SizeMax 64.
